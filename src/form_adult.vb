@@ -1,0 +1,2 @@
+Public Class form_adult
+End Class
