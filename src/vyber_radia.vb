@@ -152,8 +152,6 @@ Public Class vyber_radia
             End
         End If
 
-        If Form1.sekundy_aktualne = 0 Then BackgroundWorker2.RunWorkerAsync() ' získání verze
-
         ' načtení nastavení
         Try
             If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "/nastaveni.dat") = True Then
@@ -175,6 +173,8 @@ Public Class vyber_radia
         Catch Ex As Exception
 
         End Try
+
+        If Form1.sekundy_aktualne = 0 Then BackgroundWorker2.RunWorkerAsync() ' získání verze
 
         ' vytvoření logu pokud neexistuje
         If My.Computer.FileSystem.FileExists(My.Computer.FileSystem.CurrentDirectory & "/log.dat") = False Then
@@ -240,7 +240,7 @@ Public Class vyber_radia
         Form1.nazev = "Rádio"
         Form1.radio_url = "kiss.cz"
         Form1.Label9.Text = "Telefon: 601 111 601, e-mail: studio@kiss.cz" & vbCrLf & "SMS: 720 001 000"
-        Form1.sekundy_radio = spusteno_kiss
+        Form1.sekundy_radio = Nastaveni_nacist("spusteno_kiss", spusteno_kiss)
         Form1.Show()
         Me.Hide()
     End Sub
