@@ -29,6 +29,7 @@ Public Class StartTests
                     Assert.Equal(50, dalsi.playlist_limit)
                     Assert.Equal(1, dalsi.prefer_kval)
                     Assert.Equal("true", dalsi.skryt_minim)
+                    Cekat(Function() Not dalsi.BackgroundWorker2.IsBusy)
                     dalsi.Dispose()
                 End Sub)
     End Sub
