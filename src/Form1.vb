@@ -134,6 +134,9 @@ Public Class Form1
         PictureBox1.Visible = True
         Button5.Enabled = False
         If BackgroundWorker1.IsBusy = True Then BackgroundWorker1.CancelAsync()
+        ' DoWork does not stop on the cancel, and RunWorkerAsync throws while it runs, so the
+        ' running refresh is let finish first.
+        Do While BackgroundWorker1.IsBusy : Application.DoEvents() : Threading.Thread.Sleep(10) : Loop
         typrefresh = "vse"
         BackgroundWorker1.RunWorkerAsync()
         ' The periodic timers are stopped so they do not start another run. RunWorkerCompleted
@@ -178,7 +181,8 @@ Public Class Form1
 
         ComboBox2.Items.Add("Audio")
         If rez_zatrz = 1 Then ComboBox2.Items.Add("Video")
-        ComboBox2.SelectedIndex = vyber_radia.prefer_rez - 1
+        ' A preferred Video mode that the station does not offer falls back to Audio.
+        ComboBox2.SelectedIndex = Min(vyber_radia.prefer_rez, ComboBox2.Items.Count) - 1
 
         If rez_kval = 2 Then
             ComboBox1.Items.Add("Nízká kvalita (64 kbps)")
@@ -285,9 +289,9 @@ Public Class Form1
 
     ' Funkce na změnu kvality
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
-        ' Same precedence as the mode handler. During load, this navigates only when audio
-        ' (prefer_rez = 1) is preferred.
-        If spusteni = 1 And vyber_radia.prefer_rez = 1 Or spusteni = 0 Then
+        ' Same precedence as the mode handler. During load, this navigates only when the Audio
+        ' mode is selected (preferred, or the fallback for a missing Video mode).
+        If spusteni = 1 And ComboBox2.SelectedIndex = 0 Or spusteni = 0 Then
             WebBrowser2.Navigate("http://" + server + "/kissradio/player.php?kvalita=" & ComboBox1.SelectedIndex & "&radio=" & radio)
         End If
         If spusteni = 0 Then If vyber_radia.Log_zapis(" - [Program] - přepnutí kvality audia na '" & ComboBox1.SelectedItem & "' u rádia Kiss " & nazev & ".") = False Then MsgBox("Chyba při zapisování záznamu!", MsgBoxStyle.Critical)
@@ -413,8 +417,10 @@ Public Class Form1
             Try
                 ' porady is reset to a single slot. Index 0 is never filled, so entries start at
                 ' index 1, which the row offset and index checks in porad_zmena_Tick rely on.
+                ' akt_porad_poradi is reset with it, so it never points past a shorter list.
                 Array.Clear(porady, 0, porady.Length)
                 Array.Resize(porady, 1)
+                akt_porad_poradi = 0
 
                 data = WebKlient.DownloadString("http://www." & radio_url & "/program")
 
@@ -472,7 +478,7 @@ Public Class Form1
                     Dim aktualniCas As Date = Date.Now
                     ' A string comparison of "HH:mm" values orders correctly only when both are
                     ' zero-padded: "09:30" >= "09:00". The result is the last entry whose start
-                    ' has passed. If none has, the previous value stays.
+                    ' has passed. If none has, the value stays 0.
                     If aktualniCas.ToString("HH:mm") >= cas_vysilani Then akt_porad_poradi = porady.Length - 1
 
                 Next
@@ -532,7 +538,7 @@ Public Class Form1
             nicnehraje = 0
             ' These texts are treated as the station's filler with no song. nicnehraje = -1 then
             ' blocks the song search and the tray song balloon.
-            If Label3.Text = "NEJVÍC HUDBY" Or Label3.Text = "KISS" Or Label4.Text = " To nejlepší od 90. let" Then
+            If Label3.Text = "NEJVÍC HUDBY" Or Label3.Text = "KISS" Or Label4.Text = "To nejlepší od 90. let" Then
 
                 ' Nic nehraje
                 Label2.Visible = False
@@ -624,8 +630,8 @@ Public Class Form1
                     End If
                 Else
                     ' The end of the last song is logged only on the switch from a real song. Once
-                    ' interpret_old is filler, repeated refreshes stay silent.
-                    If interpret_old <> "NEJVÍC HUDBY" And interpret_old <> "KISS" Then vyber_radia.Log_zapis(" - [Kiss " + nazev + "] - konec hraní " + interpret_old + " - " + skladba_old + ".")
+                    ' interpret_old or skladba_old is filler, repeated refreshes stay silent.
+                    If interpret_old <> "NEJVÍC HUDBY" And interpret_old <> "KISS" And skladba_old <> "To nejlepší od 90. let" Then vyber_radia.Log_zapis(" - [Kiss " + nazev + "] - konec hraní " + interpret_old + " - " + skladba_old + ".")
                 End If
 
                 ' The value is empty only before the first full refresh, so the first show found
@@ -706,6 +712,8 @@ Public Class Form1
     Private Sub cekani_refresh_Tick(sender As Object, e As EventArgs) Handles cekani_refresh.Tick
         PictureBox1.Visible = True
         If BackgroundWorker1.IsBusy = True Then BackgroundWorker1.CancelAsync()
+        ' As in Button5_Click, a running refresh is let finish first.
+        Do While BackgroundWorker1.IsBusy : Application.DoEvents() : Threading.Thread.Sleep(10) : Loop
         typrefresh = "vse"
         BackgroundWorker1.RunWorkerAsync()
         cekani_refresh.Stop()

@@ -88,12 +88,12 @@ Public Class log
     End Sub
 
     ''' <summary>
-    ''' A direction change moves a position left at the end to 0, or one left at -1 to the end.
+    ''' A direction change moves a position left at the end to -1, or one left at -1 to the end.
     ''' </summary>
     Private Sub CheckBox2_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox2.CheckedChanged
         If Not CheckBox2.Checked Then
             If start = RichTextBox1.Text.Length Then
-                start = 0
+                start = -1
             End If
         Else
             If start = -1 Then start = RichTextBox1.Text.Length

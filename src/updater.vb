@@ -43,7 +43,7 @@ Public Class updater
             Me.soubor_poradi = 1
             Try
                 If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\" & nazvy(Me.soubor_poradi - 1)) Then
-                    System.IO.File.Move(My.Application.Info.DirectoryPath & "\" & nazvy(Me.soubor_poradi - 1), My.Application.Info.DirectoryPath & "\" & nazvy(Me.soubor_poradi - 1) & ".bck")
+                    My.Computer.FileSystem.MoveFile(My.Application.Info.DirectoryPath & "\" & nazvy(Me.soubor_poradi - 1), My.Application.Info.DirectoryPath & "\" & nazvy(Me.soubor_poradi - 1) & ".bck", True)
                 End If
             Catch Ex As Exception
 
@@ -78,7 +78,7 @@ Public Class updater
                 Me.soubor_poradi = Me.soubor_poradi + 1
                 Try
                     If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\" & nazvy(Me.soubor_poradi - 1)) Then
-                        System.IO.File.Move(My.Application.Info.DirectoryPath & "\" & nazvy(Me.soubor_poradi - 1), My.Application.Info.DirectoryPath & "\" & nazvy(Me.soubor_poradi - 1) & ".bck")
+                        My.Computer.FileSystem.MoveFile(My.Application.Info.DirectoryPath & "\" & nazvy(Me.soubor_poradi - 1), My.Application.Info.DirectoryPath & "\" & nazvy(Me.soubor_poradi - 1) & ".bck", True)
                     End If
                 Catch Ex As Exception
 
@@ -101,7 +101,8 @@ Public Class updater
                 End
             End If
         Else
-            For Each soub In nazvy
+            ' Only the files reached so far were replaced; the later ones are left as they are.
+            For Each soub In nazvy.Take(Me.soubor_poradi)
                 Try
                     If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\" & soub) Then
                         System.IO.File.Delete(My.Application.Info.DirectoryPath & "\" & soub)

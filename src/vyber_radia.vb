@@ -281,8 +281,8 @@ Public Class vyber_radia
         Client.Encoding = System.Text.Encoding.UTF8
         Try
             If kontrola_ver = "true" Then
-                verze = Client.DownloadString("http://" & server & "/kissradio/verze.dat")
-                If verze > My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build Then
+                verze = Client.DownloadString("http://" & server & "/kissradio/verze.dat").Trim
+                If New Version(verze) > New Version(My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build) Then
                     ' nová verze je dostupná k dispozici
                     data_update = Client.DownloadString("http://" & server & "/kissradio/data_update.dat")
                     nova = True

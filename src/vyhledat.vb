@@ -13,8 +13,8 @@ Public Class vyhledat
             hledat = interpret + " - "
         End If
         hledat += skladba
-        ' Escapes "&" so it cannot end the query parameter early.
-        hledat = hledat.Replace("&", "%26")
+        ' Escapes "%" first, then "&", "+" and "#", so none of them ends or changes the query.
+        hledat = hledat.Replace("%", "%25").Replace("&", "%26").Replace("+", "%2B").Replace("#", "%23")
         Label1.Text = "Interpret: " + interpret
         Label2.Text = "Skladba: " + skladba
         Return Nothing

@@ -26,6 +26,16 @@ Public Class RadioTests
                     f.Button1.PerformClick()
                     Assert.Equal("Tina %26 Bryan - ""Love"" ", hledano)
                 End Sub)
+        ' the preferred video mode that the station does not offer falls back to audio
+        Spustit(Sub()
+                    File.WriteAllText(Path.Combine(Slozka, "nastaveni.dat"), "prefer_rez=2")
+                    Stanice("10:00 - 14:00", "06:00;Ranní show;Jan")
+                    Stranka("zendavik.cz/kissradio/player.dat", "kiss=3;0")
+                    Dim f = SpustitRadio()
+                    Assert.Equal({"Audio"}, f.ComboBox2.Items.Cast(Of String))
+                    Assert.Equal(0, f.ComboBox2.SelectedIndex)
+                    Assert.True(f.ComboBox1.Enabled)
+                End Sub)
     End Sub
 
     <Fact>
@@ -77,6 +87,23 @@ Public Class RadioTests
                     Assert.False(f.porad_zmena.Enabled)
                     Assert.Equal(1, f.akt_porad_poradi)
                 End Sub)
+        ' a refresh that brings fewer shows than before, then the end of the show
+        Spustit(Sub()
+                    Cekat(Function() Date.Now.Second < 50, 15)
+                    Stanice("09:00 - " & Date.Now.AddMinutes(30).ToString("HH:mm"), "00:00;Noc;Jan", "00:00;Ráno;Eva")
+                    Dim f = SpustitRadio()
+                    Assert.Equal(2, f.akt_porad_poradi)
+                    Stanice("09:00 - " & Date.Now.ToString("HH:mm"))
+                    f.Button5.PerformClick()
+                    Cekat(Function() f.cekani_refresh.Enabled)
+                    Assert.Equal(0, f.akt_porad_poradi)
+                End Sub)
+        ' the delayed full refresh comes while a song refresh runs
+        Spustit(Sub()
+                    Dim f = Behem_obnovy()
+                    GetType(Timer).GetMethod("OnTick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.cekani_refresh, {EventArgs.Empty})
+                    Cekat(Function() f.porady.Length = 3)
+                End Sub)
     End Sub
 
     <Fact>
@@ -109,6 +136,13 @@ Public Class RadioTests
                                  "ztlumení/zapnutí zvuku u rádia Kiss Rádio.", "přepnutí do režimu video přehrávače u rádia Kiss Rádio.", "aktualizace přehrávače u rádia Kiss Rádio."},
                                  Log().Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries).Skip(2).Select(Function(r) r.Substring(r.IndexOf("[Program] - ") + 12)))
                 End Sub)
+        ' a manual refresh while a song refresh runs
+        Spustit(Sub()
+                    Dim f = Behem_obnovy()
+                    f.Button5.PerformClick()
+                    Cekat(Function() f.porady.Length = 3)
+                    Assert.Contains("- [Program] - manuální aktualizace u rádia Kiss Rádio.", Log())
+                End Sub)
     End Sub
 
     <Fact>
@@ -130,18 +164,29 @@ Public Class RadioTests
                 End Sub)
     End Sub
 
+    ' starts the station and returns while a song refresh runs; a full refresh then brings a second show
+    Private Shared Function Behem_obnovy() As Global.Kiss_radio.Form1
+        Stanice("10:00 - 14:00", "06:00;Ranní show;Jan")
+        Dim f = SpustitRadio()
+        Stanice("10:00 - 14:00", "06:00;Ranní show;Jan", "10:00;Dopoledne;Petra")
+        f.hraje_refresh.Interval = 100
+        Cekat(Function() f.BackgroundWorker1.IsBusy)
+        Return f
+    End Function
+
     <Fact>
     Public Sub VersionCheckOffersTheUpdateOnlyWhenTheServerHasANewerVersion()
-        For Each verze In {"1.0.1", "1.0.0", "off"}
+        ' the server's file may end with a line break
+        For Each verze In {"1.0.1" & vbCrLf, "1.0.0", "1.0.0" & vbCrLf, "off"}
             Spustit(Sub()
                         If verze = "off" Then File.WriteAllText(Path.Combine(Slozka, "nastaveni.dat"), "kontrola_ver=false")
-                        Stranka("zendavik.cz/kissradio/verze.dat", If(verze = "1.0.0", verze, "1.0.1"))
+                        Stranka("zendavik.cz/kissradio/verze.dat", If(verze = "off", "1.0.1", verze))
                         Stranka("zendavik.cz/kissradio/data_update.dat", "url=http://zendavik.cz/kissradio/down" & vbCrLf & "down=a.dat" & vbCrLf & "nazvy=a.dat" & vbCrLf & "velikost=1")
                         Dim novinky As String = Nothing
                         Dialog("new_ver", Sub(o) novinky = Forms.new_ver.Label2.Text)
                         Forms.vyber_radia.Show()
                         Cekat(Function() Not Forms.vyber_radia.Label4.Visible)
-                        If verze = "1.0.1" Then
+                        If verze.StartsWith("1.0.1") Then
                             Assert.Equal("Novinky ve verzi 1.0.1:", novinky)
                             Assert.Equal("http://zendavik.cz/kissradio/down", Forms.updater.urldown)
                             Assert.Equal(101, Forms.updater.verze_down)

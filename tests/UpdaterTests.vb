@@ -43,17 +43,20 @@ Public Class UpdaterTests
 
     <Fact>
     Public Sub BadDownloadRestoresTheOldFiles()
-        Dim a As String = Path.Combine(Slozka, "a.dat"), b As String = Path.Combine(Slozka, "b.dat")
+        Dim a As String = Path.Combine(Slozka, "a.dat"), b As String = Path.Combine(Slozka, "b.dat"), c As String = Path.Combine(Slozka, "c.dat")
         File.WriteAllText(a, "stará verze")
+        File.WriteAllText(c, "stará verze C")
         Spustit(Sub()
                     Stranka("zendavik.cz/kissradio/down/101/a.dat", "nová verze A")
-                    ' b.dat is not on the server
-                    Stahnout("a.dat;b.dat")
+                    Stranka("zendavik.cz/kissradio/down/101/c.dat", "nová verze C")
+                    ' b.dat is not on the server; c.dat, listed after it, is not reached
+                    Stahnout("a.dat;b.dat;c.dat")
                     Cekat(Function() Forms.updater.Label1.Text.StartsWith("Soubor č. 2 byl bohužel stažen špatně!"))
                 End Sub)
-        Assert.Equal("stará verze", File.ReadAllText(a))
+        Assert.Equal({"stará verze", "stará verze C"}, {File.ReadAllText(a), File.ReadAllText(c)})
         Assert.False(File.Exists(a & ".bck") Or File.Exists(b))
         File.Delete(a)
+        File.Delete(c)
     End Sub
 
     <Fact>
