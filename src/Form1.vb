@@ -69,7 +69,7 @@ Public Class Form1
     End Sub
 
     ' Dvojité kliknutí na NotifyIcon
-    Private Sub NotifyIcon1_MousecDoublelick(sender As Object, e As MouseEventArgs) Handles NotifyIcon1.MouseDoubleClick
+    Private Sub NotifyIcon1_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles NotifyIcon1.MouseDoubleClick
         If nicnehraje = 0 Then
             NotifyIcon1.ShowBalloonTip(5000, "Právě hraje - Kiss " + nazev, "Interpret: " + Label3.Text + vbCrLf + "Skladba: " + Label4.Text, ToolTipIcon.Info)
         Else
