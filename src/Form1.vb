@@ -358,13 +358,13 @@ Public Class Form1
 
             'Datum od do
             Try
-                Dim i As Match
-                i = Regex.Match(data, "<div class=""cas"">(.*?)<\/div>", RegexOptions.Singleline)
-                If i.Success Then
-                    Dim ii As MatchCollection = Regex.Matches(i.Value, "<span>(.*?)</span>", RegexOptions.Singleline)
+                Dim cas As Match
+                cas = Regex.Match(data, "<div class=""cas"">(.*?)<\/div>", RegexOptions.Singleline)
+                If cas.Success Then
+                    Dim casy As MatchCollection = Regex.Matches(cas.Value, "<span>(.*?)</span>", RegexOptions.Singleline)
                     ' Needs the start and end spans. With fewer than two matches, the index throws
                     ' and the value falls back to "-".
-                    casporad = ii(0).Groups(1).Value + " - " + ii(1).Groups(1).Value
+                    casporad = casy(0).Groups(1).Value + " - " + casy(1).Groups(1).Value
                 Else
                     casporad = "-"
                 End If
