@@ -20,7 +20,7 @@ Public Class vyhledat
         Return Nothing
     End Function
     Private Sub vyhledat_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        ComboBox1.SelectedIndex() = 0
+        ComboBox1.SelectedIndex = 0
         nacist_skladbu()
     End Sub
 
