@@ -15,15 +15,15 @@ Public Class vyber_radia
     Public url_down As String ' url download aktualizace
     Dim data_update As String ' data pro update
     ' konfigurační
-    Public skladba_zacatek_nastav As String = "true" ' parametr pro začátek vyhledávání pro skladbu
-    Public moderator_zacatek_nastav As String = "true" ' parametr pro začátek vyhledávání pro upozor
+    Public skladba_zacatek_nastav As String = "true" ' upozornění na začátek skladby
+    Public moderator_zacatek_nastav As String = "true" ' upozornění na změnu moderátora a pořadu
     Public radky_omez As Integer = 0 ' omezit počet řádků u logu - 0 nebo číslo vyšší než 1
     Public skryt_minim As String = "true" ' skrýt mezi ikony
     Public playlist_limit As Integer = 20 ' omezit délku playlistů [základní /20]
     Public kontrola_ver As String = "true" ' kontrolovat verze
-    Public prefer_rez As Integer = 1 ' preferovaný režim (1 - Rádio, 2 - Snídaně)
+    Public prefer_rez As Integer = 1 ' preferovaný režim (1 - audio, 2 - video)
     Public prefer_kval As Integer = 3 ' preferovaná kvalita
-    Public spusteno_kiss As Integer = 0 ' spuštěno Kiss rádio (0 audio, 1 video)
+    Public spusteno_kiss As Integer = 0 ' celková doba poslechu Kiss rádia v sekundách
 
 
     ' serverové - načtené + proměnná rejstříkové pro načtení nastavení, verze programu
